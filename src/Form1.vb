@@ -1,0 +1,83 @@
+Public Class Form1
+    Private creditStr As String = "(C) Sample Maker 2023"
+    Private vsetStr As String = "VSET "
+    Private isetStr As String = "ISET "
+    
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        LoadSettings()
+    End Sub
+
+    Private Sub LoadSettings()
+        Try
+            ' My.Settings から設定値を読み込む
+            Dim mySettings = My.Settings
+            ' A stored value outside 0 to 51.5 makes this assignment throw, and the Catch then
+            ' skips the remaining lines, keeping designer defaults.
+            Me.NudVolt.Value = mySettings.setVoltagee
+            Me.NudCurrent.Value = mySettings.setCurrent
+            Me.TbVisaAddress.Text = mySettings.visaAddressString
+
+        Catch ex As Exception
+            ' エラーが発生した場合の処理
+        End Try
+    End Sub
+
+    Private Sub SaveSettings()
+        Try
+            ' My.Settings へ設定の保存
+            Dim mySettings = My.Settings
+            mySettings.setVoltagee = NudVolt.Value
+            mySettings.setCurrent = NudCurrent.Value
+            mySettings.visaAddressString = TbVisaAddress.Text
+        Catch ex As Exception
+            ' エラーが発生した場合の処理
+        End Try
+    End Sub
+
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        SaveSettings()
+    End Sub
+
+    Private Sub SendCommand(ByVal visaAddress As String, ByVal visaCommandString As String)
+        Try
+            Dim rm As Integer = 0
+            Dim status As Integer
+            Dim vi As Integer = 0
+            ' Each command opens its own resource manager and session and closes both below, so
+            ' nothing stays open between clicks.
+            status = visa32.viOpenDefaultRM(rm)
+            status = visa32.viOpen(rm, visaAddress, 0, 0, vi)
+
+            ' Each command ends with a line feed; only this write's status decides OK, where 0 is
+            ' VI_SUCCESS.
+            status = visa32.viPrintf(vi, visaCommandString + ControlChars.Lf)
+
+            If status = 0 Then
+                Debug.Print("OK")
+            Else
+                Debug.Print("NG")
+            End If
+
+            visa32.viClose(vi)
+            visa32.viClose(rm)
+
+        Catch ex As Exception
+            Debug.Print("ERROR, " & Now.ToString("HH:mm:ss") & ", " & visaAddress & ", " & visaCommandString)
+        End Try
+
+    End Sub
+
+    Private Sub BtnSet_Click(sender As Object, e As EventArgs) Handles BtnSet.Click
+
+        ' For example, 12.5 and 1.2 send "VSET 12.5V" then "ISET 1.2A".
+        SendCommand(TbVisaAddress.Text, vsetStr & NudVolt.Value.ToString & "V")
+        SendCommand(TbVisaAddress.Text, isetStr & NudCurrent.Value.ToString & "A")
+    End Sub
+
+    Private Sub BtnOff_Click(sender As Object, e As EventArgs) Handles BtnOff.Click
+        SendCommand(TbVisaAddress.Text, vsetStr & "0V")
+        SendCommand(TbVisaAddress.Text, isetStr & "0A")
+    End Sub
+
+End Class
