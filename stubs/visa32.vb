@@ -12,11 +12,9 @@ Public Module visa32
     Private lastSession As Integer
 
     Private Function OpenSession(address As String) As Integer
-        SyncLock sessions
-            lastSession += 1
-            sessions(lastSession) = address
-            Return lastSession
-        End SyncLock
+        lastSession += 1
+        sessions(lastSession) = address
+        Return lastSession
     End Function
 
     Public Function viOpenDefaultRM(ByRef sesn As Integer) As Integer
@@ -38,14 +36,11 @@ Public Module visa32
         Dim address As String = Nothing
         If Not sessions.TryGetValue(vi, address) OrElse address Is Nothing Then Return VI_ERROR_INV_OBJECT
         Console.Out.Write(address & " <- " & writeFmt)
-        Console.Out.Flush()
         Return VI_SUCCESS
     End Function
 
     Public Function viClose(ByVal vi As Integer) As Integer
-        SyncLock sessions
-            Return If(sessions.Remove(vi), VI_SUCCESS, VI_ERROR_INV_OBJECT)
-        End SyncLock
+        Return If(sessions.Remove(vi), VI_SUCCESS, VI_ERROR_INV_OBJECT)
     End Function
 
 End Module
