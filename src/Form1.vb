@@ -49,14 +49,15 @@ Public Class Form1
             status = visa32.viOpenDefaultRM(rm)
             status = visa32.viOpen(rm, visaAddress, 0, 0, vi)
 
-            ' Each command ends with a line feed; only this write's status decides OK, where 0 is
-            ' VI_SUCCESS.
-            status = visa32.viPrintf(vi, visaCommandString + ControlChars.Lf)
+            ' Each command ends with a line feed; it is written only when the session opened, and
+            ' OK needs both to return 0, VI_SUCCESS.
+            If status = 0 Then status = visa32.viPrintf(vi, visaCommandString + ControlChars.Lf)
 
             If status = 0 Then
                 Debug.Print("OK")
             Else
                 Debug.Print("NG")
+                MessageBox.Show(visaAddress & ", " & visaCommandString, "NG")
             End If
 
             visa32.viClose(vi)
@@ -64,6 +65,7 @@ Public Class Form1
 
         Catch ex As Exception
             Debug.Print("ERROR, " & Now.ToString("HH:mm:ss") & ", " & visaAddress & ", " & visaCommandString)
+            MessageBox.Show(visaAddress & ", " & visaCommandString & ", " & ex.Message, "ERROR")
         End Try
 
     End Sub

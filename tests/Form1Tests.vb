@@ -2,17 +2,26 @@ Public Class Form1Tests
 
     Private ReadOnly settings As Global.HpPsSet.My.MySettings = Global.HpPsSet.My.MySettings.Default
 
-    ' Clicks the button on a shown form and returns what the stand-in printed and Debug.Print
-    ' wrote, in the order they came.
+    ' Clicks the button on a shown form and returns what the stand-in printed, what Debug.Print
+    ' wrote and, as [title], each message box shown (and closed), in the order they came.
     Private Shared Function Click(form As Form1, button As Button) As String
         Dim output As New IO.StringWriter()
         Dim listener As New TextWriterTraceListener(output)
         Dim consoleOut = Console.Out
+        Dim dialogs As New Timer With {.Interval = 50}
+        AddHandler dialogs.Tick, Sub()
+                                     For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                         listener.WriteLine("[" & dialog.Text & "]")
+                                         dialog.Close()
+                                     Next
+                                 End Sub
         Console.SetOut(output)
         Trace.Listeners.Add(listener)
+        dialogs.Start()
         Try
             button.PerformClick()
         Finally
+            dialogs.Dispose()
             Trace.Listeners.Remove(listener)
             Console.SetOut(consoleOut)
         End Try
@@ -55,7 +64,7 @@ Public Class Form1Tests
                          "GPIB0::5::INSTR <- ISET 1.2A" & vbLf & "OK" & vbLf, Click(form, form.BtnSet))
 
             form.TbVisaAddress.Text = ""
-            Assert.Equal("NG" & vbLf & "NG" & vbLf, Click(form, form.BtnSet))
+            Assert.Equal("NG" & vbLf & "[NG]" & vbLf & "NG" & vbLf & "[NG]" & vbLf, Click(form, form.BtnSet))
         End Using
     End Sub
 
