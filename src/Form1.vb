@@ -11,12 +11,11 @@ Public Class Form1
     Private Sub LoadSettings()
         Try
             ' My.Settings から設定値を読み込む
-            Dim mySettings = My.Settings
             ' A stored value outside 0 to 51.5 makes this assignment throw, and the Catch then
             ' skips the remaining lines, keeping designer defaults.
-            Me.NudVolt.Value = mySettings.setVoltagee
-            Me.NudCurrent.Value = mySettings.setCurrent
-            Me.TbVisaAddress.Text = mySettings.visaAddressString
+            Me.NudVolt.Value = My.Settings.setVoltagee
+            Me.NudCurrent.Value = My.Settings.setCurrent
+            Me.TbVisaAddress.Text = My.Settings.visaAddressString
 
         Catch ex As Exception
             ' エラーが発生した場合の処理
@@ -26,10 +25,9 @@ Public Class Form1
     Private Sub SaveSettings()
         Try
             ' My.Settings へ設定の保存
-            Dim mySettings = My.Settings
-            mySettings.setVoltagee = NudVolt.Value
-            mySettings.setCurrent = NudCurrent.Value
-            mySettings.visaAddressString = TbVisaAddress.Text
+            My.Settings.setVoltagee = NudVolt.Value
+            My.Settings.setCurrent = NudCurrent.Value
+            My.Settings.visaAddressString = TbVisaAddress.Text
         Catch ex As Exception
             ' エラーが発生した場合の処理
         End Try
