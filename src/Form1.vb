@@ -48,10 +48,10 @@ Public Class Form1
             status = visa32.viOpen(rm, visaAddress, 0, 0, vi)
 
             ' Each command ends with a line feed; it is written only when the session opened, and
-            ' OK needs both to return 0, VI_SUCCESS.
-            If status = 0 Then status = visa32.viPrintf(vi, visaCommandString + ControlChars.Lf)
+            ' OK needs both to return VI_SUCCESS.
+            If status = visa32.VI_SUCCESS Then status = visa32.viPrintf(vi, visaCommandString + ControlChars.Lf)
 
-            If status = 0 Then
+            If status = visa32.VI_SUCCESS Then
                 Debug.Print("OK")
             Else
                 Debug.Print("NG")

@@ -3,7 +3,7 @@
 ' an open instrument session is printed to standard output as "<address> <- <text>".
 Public Module visa32
 
-    Private Const VI_SUCCESS As Integer = 0
+    Public Const VI_SUCCESS As Integer = 0
     Private Const VI_ERROR_INV_OBJECT As Integer = &HBFFF000E
     Private Const VI_ERROR_INV_RSRC_NAME As Integer = &HBFFF0012
 
